@@ -112,7 +112,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Form1_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Form1_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If Asc(e.KeyChar) = 13 Then
             Select Case Me.ActiveControl.Name
                 Case "btnPCF01"
@@ -160,10 +160,10 @@ Public Class Form1
                 Case "btnPCF06"
                     btnPCF06.BackColor = Color.LightBlue
                     btnPCF06.PerformClick()
-                Case "btnPCF0N"
+                Case "btnPCF0B"
                     btnPCF0B.BackColor = Color.LightBlue
                     btnPCF0B.PerformClick()
-                Case "btnPCF0R"
+                Case "btnPCF0X"
                     btnPCF0X.BackColor = Color.LightBlue
                     btnPCF0X.PerformClick()
                 Case "btnSAFT"

@@ -64,6 +64,10 @@ Public Class Form1
     ''' in the status strip. Every launcher depends on mPathPCF and mPathData being set here.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        If AlreadyRunning() Then
+            MsgBox("O Menu Principal Lasernet 2000 já existe em memória", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Lasernet")
+            End
+        End If
         ' Element 0 is the menu's own path, so a count above 1 means at least one argument was
         ' given. Only the first argument is used.
         Dim CmdLindArgs As Object = Environment.GetCommandLineArgs()
@@ -155,7 +159,7 @@ Public Class Form1
 
         If File.Exists(mPathPCF & "PCF01.EXE") Then
 
-            Dim OtherProcesses As Process() = Process.GetProcessesByName("pcf011111")
+            Dim OtherProcesses As Process() = Process.GetProcessesByName("pcf01")
             If OtherProcesses.Length = 0 Then
                 info = New ProcessStartInfo
                 info.FileName = mPathPCF & "PCF01.EXE"
@@ -255,7 +259,7 @@ Public Class Form1
 
         If File.Exists(mPathPCF & "PCF06.EXE") Then
 
-            Dim OtherProcesses As Process() = Process.GetProcessesByName("pcf061111")
+            Dim OtherProcesses As Process() = Process.GetProcessesByName("pcf06")
             If OtherProcesses.Length = 0 Then
                 info = New ProcessStartInfo
                 info.FileName = mPathPCF & "PCF06.EXE"

@@ -32,6 +32,16 @@ Public Class MainForm
 			, MessageBoxButtons.OK, MessageBoxIcon.Information)
 	End Sub
 
+	' The elevated copy started by ElevateIfNeeded gets "-sync" and the chosen server, and
+	' synchronizes as soon as it has loaded.
+	Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+		Dim args As String() = Environment.GetCommandLineArgs
+		If args.Length > 1 AndAlso args(1) = "-sync" Then
+			If args.Length > 2 Then cbServers.Text = args(2)
+			Me.Synchronize
+		End If
+	End Sub
+
 	''' Handles btnSynchronize control.
 	Private Sub btnSynchronize_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSynchronize.Click
 		Dim b As Boolean = ElevateIfNeeded()
@@ -70,7 +80,7 @@ Public Class MainForm
 			Dim procInfo As New ProcessStartInfo()
 			procInfo.Verb = "runas"
 			procInfo.FileName = Process.GetCurrentProcess.MainModule.FileName
-			procInfo.Arguments = "-sync"
+			procInfo.Arguments = "-sync " & cbServers.Text
 
 			Try
 				Process.Start(procInfo)

@@ -1,10 +1,12 @@
 using System;
+using west.xml.toolkit;
 
 namespace west.tax
 {
     /// <summary>
     /// The qualified business income deduction worksheet (IRC section 199A) for one business.
     /// </summary>
+    [DMSerialization(Recurse = true)]
     public class QualifiedBusinessIncomeDeduction
     {
         /// <summary>Taxable income up to which no wage limit applies: single, then married.</summary>
@@ -13,18 +15,25 @@ namespace west.tax
         /// <summary>Width of the phase-in range above the threshold: single, then married.</summary>
         private static readonly decimal[] PhaseInRanges = { 50000M, 100000M };
 
+        [DMSerialization]
         public string BusinessName { get; set; }
 
+        [DMSerialization]
         public bool IsMarried { get; set; }
 
+        [DMSerialization]
         public bool IsServiceBusiness { get; set; }
 
+        [DMSerialization]
         public decimal QualifiedBusinessIncome { get; set; }
 
+        [DMSerialization]
         public decimal TaxableIncome { get; set; }
 
+        [DMSerialization]
         public decimal BusinessWages { get; set; }
 
+        [DMSerialization]
         public decimal UnadjustedTaxBasisInProperty { get; set; }
 
         /// <summary>

@@ -1,0 +1,79 @@
+using System;
+using System.Collections;
+using System.IO;
+using System.Xml.Linq;
+using west.xml.toolkit;
+
+namespace west.support
+{
+    /// <summary>
+    /// Rebuilds a support case from the XML that CaseXmlWriter.WriteCase wrote.
+    /// </summary>
+    public class CaseReader
+    {
+        /// <summary>Reads from the stream's position, or from its start when it is left at its end.</summary>
+        public SupportCase Read(Stream stream)
+        {
+            if (stream.CanSeek && stream.Position >= stream.Length)
+            {
+                stream.Seek(0, SeekOrigin.Begin);
+            }
+
+            var supportCase = new SupportCase();
+            Fill(supportCase, XElement.Load(stream));
+            return supportCase;
+        }
+
+        /// <summary>Sets the marked properties of target from the child elements of element.</summary>
+        private static void Fill(object target, XElement element)
+        {
+            foreach (var child in element.Elements())
+            {
+                var property = target.GetType().GetProperty(child.Name.LocalName);
+                if (property == null || DMSerializationAttribute.Of(property) == null)
+                {
+                    continue;
+                }
+
+                if (!DMSerializationAttribute.Recurses(property))
+                {
+                    property.SetValue(target, XmlTk.XmlConvert(child.Value, property.PropertyType));
+                    continue;
+                }
+
+                var value = property.GetValue(target);
+                if (value == null)
+                {
+                    value = Activator.CreateInstance(property.PropertyType);
+                    property.SetValue(target, value);
+                }
+
+                var list = value as IList;
+                if (list == null)
+                {
+                    Fill(value, child);
+                    continue;
+                }
+
+                list.Clear();
+                var itemType = property.PropertyType.GetGenericArguments()[0];
+                foreach (var item in child.Elements())
+                {
+                    list.Add(ReadValue(item, itemType));
+                }
+            }
+        }
+
+        private static object ReadValue(XElement element, Type type)
+        {
+            if (!DMSerializationAttribute.Recurses(type))
+            {
+                return XmlTk.XmlConvert(element.Value, type);
+            }
+
+            var value = Activator.CreateInstance(type);
+            Fill(value, element);
+            return value;
+        }
+    }
+}

@@ -11,5 +11,17 @@ namespace west.support
     {
         [DMSerialization]
         public TimePeriod ReportPeriod { get; set; }
+
+        /// <summary>The largest amount the report varies to.</summary>
+        [DMSerialization]
+        public decimal EndValue { get; set; } = 2000M;
+
+        [DMSerialization]
+        public int NumberOfIntervals { get; set; } = 20;
+
+        public decimal Increment
+        {
+            get { return EndValue / NumberOfIntervals; }
+        }
     }
 }

@@ -48,6 +48,19 @@ namespace west.support
                     property.SetValue(target, value);
                 }
 
+                var dictionary = value as IDictionary;
+                if (dictionary != null)
+                {
+                    dictionary.Clear();
+                    var types = property.PropertyType.GetGenericArguments();
+                    foreach (var item in child.Elements())
+                    {
+                        dictionary.Add(XmlTk.XmlConvert((string)item.Attribute("Key"), types[0]), ReadValue(item, types[1]));
+                    }
+
+                    continue;
+                }
+
                 var list = value as IList;
                 if (list == null)
                 {

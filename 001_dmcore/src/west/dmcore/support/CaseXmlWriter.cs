@@ -9,7 +9,7 @@ namespace west.support
     /// <summary>
     /// Writes objects to a stream as XML: each property that carries DMSerialization becomes an
     /// element, holding the value's text or, with Recurse, the object's own properties or the
-    /// list's items.
+    /// list's or dictionary's items, a dictionary's under their Key.
     /// </summary>
     public class CaseXmlWriter
     {
@@ -41,7 +41,7 @@ namespace west.support
             stream.Flush();
         }
 
-        private static void WriteValue(XmlWriter xml, string name, object value, bool recurse)
+        private static void WriteValue(XmlWriter xml, string name, object value, bool recurse, string key = null)
         {
             if (value == null)
             {
@@ -49,9 +49,22 @@ namespace west.support
             }
 
             xml.WriteStartElement(name);
+            if (key != null)
+            {
+                xml.WriteAttributeString("Key", key);
+            }
+
             if (!recurse)
             {
                 xml.WriteString(XmlTk.XmlConvert(value));
+            }
+            else if (value is IDictionary)
+            {
+                foreach (DictionaryEntry entry in (IDictionary)value)
+                {
+                    var item = entry.Value;
+                    WriteValue(xml, item.GetType().Name, item, DMSerializationAttribute.Recurses(item.GetType()), XmlTk.XmlConvert(entry.Key));
+                }
             }
             else if (value is IEnumerable && !(value is string))
             {

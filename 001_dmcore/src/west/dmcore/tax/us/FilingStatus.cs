@@ -1,11 +1,14 @@
 namespace west.tax.us
 {
     /// <summary>
-    /// A partner's federal filing status.
+    /// A partner's filing status; with Other the calculation picks Single or Head of household.
     /// </summary>
     public enum FilingStatus
     {
         MarriedFilingJointly,
-        Other
+        Other,
+        Single,
+        MarriedFilingSeparately,
+        HeadOfHousehold
     }
 }

@@ -173,9 +173,8 @@ Public Class Form1
                     btnExit.BackColor = Color.LightBlue
                     btnExit.PerformClick()
             End Select
+            btnPCF01.Select()
         End If
-
-        btnPCF01.Select()
 
     End Sub
 

@@ -50,10 +50,10 @@ Public Class PCF00Tests
         Assert.That(run.Messages, [Is].EqualTo({"Dranovik: O programa de Contas a Receber " & run.Folder & "\ PCF05.EXE não foi encontrado"}))
     End Sub
 
-    ' A letter reaches Form1_KeyPress (KeyPreview), which puts the focus on btnPCF01; from there
-    ' Shift+Tab goes to btnExit, btnSAFT, btnPCF0X, btnPCF0B. Ctrl+M types the carriage return that
-    ' Form1_KeyPress handles for the focused button; Enter itself clicks the focused button (under
-    ' Mono without a KeyPress).
+    ' Without a window manager Form1_Activated never runs, so the focus starts on btnExit; Tab goes
+    ' to btnPCF01, and from there Shift+Tab to btnExit, btnSAFT, btnPCF0X, btnPCF0B. Ctrl+M types
+    ' the carriage return that Form1_KeyPress handles for the focused button, which then puts the
+    ' focus back on btnPCF01; Enter itself clicks the focused button (under Mono without a KeyPress).
     <Test>
     Public Sub EnterOnAFocusedButtonStartsItsModule()
         For Each name As String In {"PCF01", "PCF0B", "PCF0X"}
@@ -61,7 +61,7 @@ Public Class PCF00Tests
         Next
         run.Start()
         MainWindow()
-        run.Keys("x", "shift+Tab", "shift+Tab", "shift+Tab", "shift+Tab", "ctrl+m")
+        run.Keys("Tab", "shift+Tab", "shift+Tab", "shift+Tab", "shift+Tab", "ctrl+m")
         run.Keys("shift+Tab", "shift+Tab", "shift+Tab", "ctrl+m")
         run.Keys("Return")
         MenuRun.WaitFor(Function() run.Started.Length >= 3)

@@ -136,7 +136,7 @@ Public NotInheritable Class MenuRun
                     id = Run("xdotool", "search --onlyvisible --maxdepth 1 --name " & Quote(pattern)).Split(ChrW(10))(0)
                     Return id <> ""
                 End Function)
-        If id = "" Then Assert.Fail("No window " & pattern)
+        If id = "" Then Assert.Fail("No window " & pattern & vbLf & Output)
         Run("xdotool", "windowfocus --sync " & id)
         Return id
     End Function

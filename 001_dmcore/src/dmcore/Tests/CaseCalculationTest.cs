@@ -7,6 +7,7 @@ namespace dmcore.Tests
 
    using west.reports;
    using west.support;
+   using west.tax;
    using west.tax.us;
 
    /// <summary>
@@ -98,6 +99,7 @@ namespace dmcore.Tests
          var child = new Child { Name = "Ann" };
          supportCase.P1.Children.Add("Ann", child);
          supportCase.P1.PerChildExpenses.Add(new PerChildExpenses(child) { ChildCareExpenses = 4000M });
+         supportCase.P1.HardshipChildrenFactor = 0.1 + 0.2;
          var stream = new MemoryStream();
          new CaseXmlWriter(stream).WriteCase(supportCase);
 
@@ -105,6 +107,48 @@ namespace dmcore.Tests
          Assert.AreEqual("Ann", read.P1.Children["Ann"].Name);
          Assert.AreEqual(4000M, read.P1.PerChildExpenses[0].ChildCareExpenses);
          Assert.AreEqual(2019, read.Year);
+         Assert.AreEqual(0.1 + 0.2, read.P1.HardshipChildrenFactor);
+      }
+
+      private static decimal P1UsTaxLiability(SupportCase supportCase)
+      {
+         var model = CaseModel.GetTaxesOnlyModel();
+         model.SupportCase = supportCase;
+         model.Calculate();
+         return model.Results.Finances.P1Finances.TaxPackage.UsTaxPackage.TaxLiability;
+      }
+
+      [Test]
+      public void ACaseReadBackKeepsItsChildCareCredit()
+      {
+         var supportCase = new SupportCase(2019);
+         supportCase.P1.Wages = 70000M;
+         var child = new Child { Name = "Ann", DateOfBirth = new DateTime(2013, 5, 5) };
+         supportCase.P1.Children.Add("Ann", child);
+         supportCase.P1.PerChildExpenses.Add(new PerChildExpenses(child) { ChildCareExpenses = 5200M });
+
+         // Head of household: 70000 - 18350 = 51650 taxable, 1385 + 4536 = 5921, less the 2000
+         // child tax credit and 20% of 3000 in care credit, plus 5355 social security and Medicare.
+         Assert.AreEqual(8676.00M, P1UsTaxLiability(supportCase));
+         var stream = new MemoryStream();
+         new CaseXmlWriter(stream).WriteCase(supportCase);
+         Assert.AreEqual(8676.00M, P1UsTaxLiability(new CaseReader().Read(stream)));
+      }
+
+      [Test]
+      public void AvailableChildCareCreditFollowsTheCalculationsRule()
+      {
+         var model = CaseModel.GetTaxesOnlyModel();
+         var child = new Child { DateOfBirth = new DateTime(2004, 6, 1) };
+         model.SupportCase.P1.Children.Add("Teen", child);
+         model.SupportCase.P1.PerChildExpenses.Add(new PerChildExpenses(child) { ChildCareExpenses = 1000M });
+         Calculate(model, 2019, 70000M, 0M);
+         var partner = new CaseReportComposite(model).OptResultComposite.P1Composite.Partner;
+
+         // Aged 15 at the end of 2019, past the care credit's limit of 13.
+         Assert.AreEqual(0M, partner.GetAvailableChildCareCredit(child));
+         child.EnableChildCareCredit = CreditQualificationMode.AlwaysQualified;
+         Assert.AreEqual(200M, partner.GetAvailableChildCareCredit(child));
       }
    }
 }

@@ -44,7 +44,7 @@ namespace west.support
             var package = calculator.Calculate(SupportCase, partner);
             return new PartnerFinances
             {
-                Partner = partner.ForResults(package.UsTaxPackage.Agi),
+                Partner = partner.ForResults(package.UsTaxPackage.Agi, new DateTime(SupportCase.Year, 12, 31)),
                 TaxPackage = package,
                 NetDisposableIncome = partner.Wages - package.TaxLiability
                     - partner.MandatoryRetirementContributions - partner.NonQualMandatoryRetirementContributions

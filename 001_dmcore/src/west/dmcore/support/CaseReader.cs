@@ -1,6 +1,8 @@
 using System;
 using System.Collections;
 using System.IO;
+using System.Linq;
+using System.Text;
 using System.Xml.Linq;
 using west.xml.toolkit;
 
@@ -21,7 +23,25 @@ namespace west.support
 
             var supportCase = new SupportCase();
             Fill(supportCase, XElement.Load(stream));
+            foreach (var partner in new[] { supportCase.P1, supportCase.P2 })
+            {
+                // An expense names its child by value in the XML; it refers to the case's own child again.
+                foreach (var expenses in partner.PerChildExpenses.Where(e => e.Child != null))
+                {
+                    var text = TextOf(expenses.Child);
+                    expenses.Child = partner.Children.Values.Concat(supportCase.PrimaryRelationship.Children).Concat(partner.NewRelationship.StepChildren)
+                        .FirstOrDefault(c => TextOf(c) == text) ?? expenses.Child;
+                }
+            }
+
             return supportCase;
+        }
+
+        private static string TextOf(Child child)
+        {
+            var stream = new MemoryStream();
+            new CaseXmlWriter(stream).writeObject(child);
+            return Encoding.UTF8.GetString(stream.ToArray());
         }
 
         /// <summary>Sets the marked properties of target from the child elements of element.</summary>

@@ -1,3 +1,4 @@
+using System;
 using System.Collections.Generic;
 using System.Linq;
 using west.tax;
@@ -136,21 +137,33 @@ namespace west.support
         /// <summary>Federal AGI found by the calculation that made this result partner.</summary>
         public decimal Agi { get; private set; }
 
-        /// <summary>The child care credit for the child: the amount entered, else the expenses at the rate for Agi.</summary>
+        /// <summary>The last day of the tax year of the calculation that made this result partner.</summary>
+        private DateTime lastDayOfTaxYear;
+
+        /// <summary>
+        /// The child care credit for a child who qualifies for it on the last day of the tax year:
+        /// the amount entered, else the expenses at the rate for Agi.
+        /// </summary>
         public decimal GetAvailableChildCareCredit(Child child)
         {
             var expenses = PerChildExpenses.FirstOrDefault(e => e.Child == child);
-            return expenses == null ? 0M : expenses.ChildCareCredit ?? UsTaxTable.ChildCareCredit(expenses.ChildCareExpenses, Agi);
+            if (expenses == null || !MasterTaxCalculator.Qualifies(child.EnableChildCareCredit, child, UsTaxTable.CareCreditAgeLimit, lastDayOfTaxYear))
+            {
+                return 0M;
+            }
+
+            return expenses.ChildCareCredit ?? UsTaxTable.ChildCareCredit(expenses.ChildCareExpenses, Agi);
         }
 
         /// <summary>
         /// The calculation's own partner: this partner's figures and lists, its AGI, its own payer
         /// and no new spouse set up.
         /// </summary>
-        internal Partner ForResults(decimal agi)
+        internal Partner ForResults(decimal agi, DateTime lastDayOfTaxYear)
         {
             var result = (Partner)MemberwiseClone();
             result.Agi = agi;
+            result.lastDayOfTaxYear = lastDayOfTaxYear;
             result.NewSpouse = new Person();
             result.NewRelationship = new PersonalRelationship();
             result.PrimaryPayer = new Payer { PartnerSupportPaidOther = PrimaryPayer.PartnerSupportPaidOther };

@@ -58,7 +58,7 @@ namespace west.tax
             return chosen;
         }
 
-        private static bool Qualifies(CreditQualificationMode mode, Child child, int ageLimit, DateTime lastDay)
+        internal static bool Qualifies(CreditQualificationMode mode, Child child, int ageLimit, DateTime lastDay)
         {
             return mode == CreditQualificationMode.AlwaysQualified
                 || (mode == CreditQualificationMode.ByRules && child.GetAgeAsOf(lastDay) < ageLimit);

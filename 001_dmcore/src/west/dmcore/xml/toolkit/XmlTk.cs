@@ -21,6 +21,11 @@ namespace west.xml.toolkit
                 return System.Xml.XmlConvert.ToString((bool)value);
             }
 
+            if (value is double)
+            {
+                return ((double)value).ToString("G17", CultureInfo.InvariantCulture);
+            }
+
             var formattable = value as IFormattable;
             return formattable != null ? formattable.ToString(null, CultureInfo.InvariantCulture) : value.ToString();
         }

@@ -99,6 +99,7 @@ namespace dmcore.Tests
          var child = new Child { Name = "Ann" };
          supportCase.P1.Children.Add("Ann", child);
          supportCase.P1.PerChildExpenses.Add(new PerChildExpenses(child) { ChildCareExpenses = 4000M });
+         supportCase.P1.HardshipChildren.Add(child);
          supportCase.P1.HardshipChildrenFactor = 0.1 + 0.2;
          var stream = new MemoryStream();
          new CaseXmlWriter(stream).WriteCase(supportCase);
@@ -108,6 +109,8 @@ namespace dmcore.Tests
          Assert.AreEqual(4000M, read.P1.PerChildExpenses[0].ChildCareExpenses);
          Assert.AreEqual(2019, read.Year);
          Assert.AreEqual(0.1 + 0.2, read.P1.HardshipChildrenFactor);
+         var composite = new SupportCaseComposite(read);
+         Assert.IsTrue(composite.IsHardshipChild(new ChildComposite(read.P1.Children["Ann"], composite)));
       }
 
       private static decimal P1UsTaxLiability(SupportCase supportCase)

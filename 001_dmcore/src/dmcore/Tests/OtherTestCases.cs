@@ -219,6 +219,25 @@ namespace dmcore.Tests
       }
 
       [Test]
+      public void PCECompositeChildCareCreditFollowsTheCalculationsRule()
+      {
+         // A step child starts disqualified, so at 6 it gets no credit on P1's 3000.
+         this.supportCase.P1.Wages = 70000;
+         var step = this.supportCaseCompsite.AddStepChild(this.supportCaseCompsite.p1);
+         step.DateOfBirth = new DateTime(this.supportCase.Year - 6, 01, 01);
+         var stepExpenses = new PerChildExpenses(step) { ChildCareExpenses = 3000 };
+         this.supportCase.P1.PerChildExpenses.Add(stepExpenses);
+         Assert.AreEqual(0, new PerChildExpensesComposite(this.supportCaseCompsite, stepExpenses).ChildCareCredit);
+
+         // At 15 but always qualified: 20% of 100 a month at P1's AGI of 70000.
+         this.perChildExpensesComposite.Child.DateOfBirth = new DateTime(this.supportCase.Year - 15, 02, 02);
+         this.perChildExpensesComposite.Child.EnableChildCareCredit = CreditQualificationMode.AlwaysQualified;
+         this.perChildExpensesComposite.ChildCareExpenses = 100;
+         this.supportCase.P1.PerChildExpenses.Add(this.perChildExpenses);
+         Assert.AreEqual(20, this.perChildExpensesComposite.ChildCareCredit);
+      }
+
+      [Test]
       public void AddStepChildTest()
       {
          var comp = new SupportCaseComposite(this.supportCase);

@@ -55,8 +55,9 @@ namespace west.reports
         }
 
         /// <summary>
-        /// The credit entered; else, for a child under 13 at the end of the tax year, the credit on
-        /// the expenses at the rate for the AGI of the partner who has them.
+        /// The credit entered; else, for a child whose care credit mode and age at the end of the tax
+        /// year qualify it as in the calculation, the credit on the expenses at the rate for the AGI
+        /// of the partner who has them.
         /// </summary>
         public decimal ChildCareCredit
         {
@@ -67,7 +68,7 @@ namespace west.reports
                     return PeriodUtil.FromAnnual(expenses.ChildCareCredit.Value, TargetPeriod);
                 }
 
-                if (Child.GetAgeAsOf(supportCase.LastDayOfTaxYear) >= UsTaxTable.CareCreditAgeLimit)
+                if (!MasterTaxCalculator.Qualifies(Child.EnableChildCareCredit, Child, UsTaxTable.CareCreditAgeLimit, supportCase.LastDayOfTaxYear))
                 {
                     return 0M;
                 }

@@ -25,16 +25,23 @@ namespace west.support
             Fill(supportCase, XElement.Load(stream));
             foreach (var partner in new[] { supportCase.P1, supportCase.P2 })
             {
-                // An expense names its child by value in the XML; it refers to the case's own child again.
+                // An expense or a hardship child names its child by value in the XML; it refers to the case's own child again.
                 foreach (var expenses in partner.PerChildExpenses.Where(e => e.Child != null))
                 {
-                    var text = TextOf(expenses.Child);
-                    expenses.Child = partner.Children.Values.Concat(supportCase.PrimaryRelationship.Children).Concat(partner.NewRelationship.StepChildren)
-                        .FirstOrDefault(c => TextOf(c) == text) ?? expenses.Child;
+                    expenses.Child = OwnChild(supportCase, partner, expenses.Child);
                 }
+
+                partner.HardshipChildren = partner.HardshipChildren.Select(c => OwnChild(supportCase, partner, c)).ToList();
             }
 
             return supportCase;
+        }
+
+        private static Child OwnChild(SupportCase supportCase, Partner partner, Child child)
+        {
+            var text = TextOf(child);
+            return partner.Children.Values.Concat(supportCase.PrimaryRelationship.Children).Concat(partner.NewRelationship.StepChildren)
+                .FirstOrDefault(c => TextOf(c) == text) ?? child;
         }
 
         private static string TextOf(Child child)

@@ -118,8 +118,8 @@ namespace dmcore.Tests
 
 		private SupportCase readCase()
 		{
-			// Reads from the current stream position; callers depend on a rewind having happened
-			// first.
+			// Rewinds first, so the read starts at the top of what was written.
+			stream.Seek(0, SeekOrigin.Begin);
 			return reader.Read(stream);
 		}
 
@@ -185,8 +185,6 @@ namespace dmcore.Tests
 			supportCase = new SupportCase();
 			supportCase.P1.QualifiedBusinessIncomeDeduction = qbid;
 			this.writeCase();
-			// Read comes before printing here, so the read starts wherever the write left the
-			// stream.
 			var readCase = this.readCase();
 			this.printXmlString();
 			Assert.AreEqual(qbid, readCase.P1.QualifiedBusinessIncomeDeduction);

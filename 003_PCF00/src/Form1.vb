@@ -28,6 +28,16 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim appArgs As String() = Environment.GetCommandLineArgs
 
+        ' If the marker file exists, programs are taken from a fixed folder. Otherwise they come
+        ' from the current directory, so the menu must be started with its working directory set
+        ' to the program folder. The trailing "\" is required because executable and DBF names are
+        ' appended directly.
+        If System.IO.File.Exists("C:\DevelopmentSystem.txt") = True Then
+            mPathPcf = "E:\XPCF\"
+        Else
+            mPathPcf = System.Environment.CurrentDirectory & "\"
+        End If
+
         If appArgs.Length > 1 Then
             mDirFile = appArgs(1)
 
@@ -42,11 +52,11 @@ Public Class Form1
                 End
             End If
 
-            ' For example, an argument "EMPRESA2" gives "EMPRESA2.DBF". This existence check
-            ' resolves against the current directory, not against mPathPcf.
+            ' For example, an argument "EMPRESA2" gives "EMPRESA2.DBF". It is looked for in
+            ' mPathPcf, where it is opened below.
             Dim wUsedBase As Object = Trim(mDirFile) + ".DBF"
 
-            If File.Exists(wUsedBase) = False Then
+            If File.Exists(mPathPcf & wUsedBase) = False Then
                 MsgBox("Ficheiro " & wUsedBase & " não existe!", MsgBoxStyle.Critical, "Dranovik")
                 End
             End If
@@ -64,16 +74,6 @@ Public Class Form1
         ' form.
         mPathProgramFiles = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)
         Dim wPathProgramFiles As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
-
-        ' If the marker file exists, programs are taken from a fixed folder. Otherwise they come
-        ' from the current directory, so the menu must be started with its working directory set
-        ' to the program folder. The trailing "\" is required because executable and DBF names are
-        ' appended directly.
-        If System.IO.File.Exists("C:\DevelopmentSystem.txt") = True Then
-            mPathPcf = "E:\XPCF\"
-        Else
-            mPathPcf = System.Environment.CurrentDirectory & "\"
-        End If
 
         Dim mNomeBase As Object
 

@@ -26,8 +26,7 @@ Public Class MainForm
 #End Region
 
 	Private Sub Synchronize()
-		Dim servername As String = cbServers.Text
-		Rebex.Net.Ntp.SynchronizeSystemClock(servername)
+		Rebex.Net.Ntp.SynchronizeSystemClock(cbServers.Text)
 		MessageBox.Show(String.Format("Data/hora acertados. A data e horas correctas são agora {0}.", DateTime.Now), "Acerto da Data/Hora" _
 			, MessageBoxButtons.OK, MessageBoxIcon.Information)
 	End Sub
@@ -44,8 +43,7 @@ Public Class MainForm
 
 	''' Handles btnSynchronize control.
 	Private Sub btnSynchronize_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSynchronize.Click
-		Dim b As Boolean = ElevateIfNeeded()
-		If (b = True) Then
+		If ElevateIfNeeded() Then
 			' Setting the system clock needs Administrator rights, so this runs only after the
 			' check passes.
 			Me.Synchronize
@@ -55,7 +53,7 @@ Public Class MainForm
 	''' Handles btnStratum control.
 	Private Sub btnStratum_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnStratum.Click
 		Dim ntp As Rebex.Net.Ntp = New Rebex.Net.Ntp(cbServers.Text)
-		ntp.VersionNumber = CType(4, Byte)
+		ntp.VersionNumber = 4
 
 		Dim response As NtpResponse = ntp.GetTime
 		Dim packet As NtpPacket = response.Packet

@@ -70,11 +70,10 @@ Public Class Form1
         End If
         ' Element 0 is the menu's own path, so a count above 1 means at least one argument was
         ' given. Only the first argument is used.
-        Dim CmdLindArgs As Object = Environment.GetCommandLineArgs()
-        Dim ArgsNum As Object = CmdLindArgs.length
+        Dim CmdLineArgs As String() = Environment.GetCommandLineArgs()
 
-        If ArgsNum > 1 Then
-            mPathData = CmdLindArgs(1)
+        If CmdLineArgs.Length > 1 Then
+            mPathData = CmdLineArgs(1)
             ' Mid is 1-based, so this demands a drive letter and colon, as in "C:\PCFFILES\DATA".
             ' A UNC path, a relative folder, or an argument shorter than two characters fails the
             ' check.
@@ -93,15 +92,12 @@ Public Class Form1
         ' no trailing backslash, so the production paths below add one.
         mPrgFolder = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
 
-        ' The presence of this file alone switches every folder to the development layout; its
-        ' content is never read.
-        Dim vVerify As Object = File.Exists("C:\DevelopmentSystem.txt")
-
         Dim Versao As Object
         Dim pDirectory As Object
 
-        ' vVerify is an Object holding a Boolean, so this comparison is resolved at run time.
-        If vVerify = True Then
+        ' The presence of this file alone switches every folder to the development layout; its
+        ' content is never read.
+        If File.Exists("C:\DevelopmentSystem.txt") Then
             Versao = "Desenvolvimento"
             mPCF01_ProgramFolder = "E:\AA2000\PCF01\bin\x86\Release\"
             mPCF06_ProgramFolder = "E:\AA2000\PCF06\bin\x86\Release\"

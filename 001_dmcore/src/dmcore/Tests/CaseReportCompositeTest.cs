@@ -74,16 +74,16 @@ namespace dmcore.Tests
             var childOfPrimary = new Child(); 
             caseModel.SupportCase.P1.Children.Add("child1", childOfPrimary);
             caseModel.Calculate();
-            var tstAgency1PartnerComposite = (PartnerComposite)new CaseReportComposite(caseModel).OptResultComposite.P1Composite;
-            tstAgency1PartnerComposite.IncludeMinWagesOnReport = true;
-            tstAgency1PartnerComposite.PartnerSupportPaidOther = 100;
+            var p1Composite = (PartnerComposite)new CaseReportComposite(caseModel).OptResultComposite.P1Composite;
+            p1Composite.IncludeMinWagesOnReport = true;
+            p1Composite.PartnerSupportPaidOther = 100;
             // A child with no care costs is expected to get no child care credit.
-            var actualtstAgencyAvailableChildCareCreditTest = tstAgency1PartnerComposite.Partner.GetAvailableChildCareCredit(childOfPrimary);
+            var availableChildCareCredit = p1Composite.Partner.GetAvailableChildCareCredit(childOfPrimary);
 
-            Assert.IsTrue(tstAgency1PartnerComposite.PartnerSupportPaidOther == 100);
-            Assert.IsTrue(tstAgency1PartnerComposite.IncludeMinWagesOnReport);
-            Assert.IsTrue(actualtstAgencyAvailableChildCareCreditTest == 0);
-            Assert.IsNotNull(tstAgency1PartnerComposite.TotalAdjustments);
+            Assert.IsTrue(p1Composite.PartnerSupportPaidOther == 100);
+            Assert.IsTrue(p1Composite.IncludeMinWagesOnReport);
+            Assert.IsTrue(availableChildCareCredit == 0);
+            Assert.IsNotNull(p1Composite.TotalAdjustments);
         }
 
         [Test]
@@ -98,12 +98,12 @@ namespace dmcore.Tests
             caseModel.SupportCase.P1.Children.Add("child1", childOfPrimary);
             caseModel.SupportCase.Year = 2017;
             caseModel.Calculate();
-            var tstAgency1PartnerComposite = (PartnerComposite)new CaseReportComposite(caseModel).OptResultComposite.P1Composite;
-            tstAgency1PartnerComposite.TotalAdjustments = 10000M;
-            tstAgency1PartnerComposite.DomesticProductionDed = 5000M;
+            var p1Composite = (PartnerComposite)new CaseReportComposite(caseModel).OptResultComposite.P1Composite;
+            p1Composite.TotalAdjustments = 10000M;
+            p1Composite.DomesticProductionDed = 5000M;
 
-            Assert.IsNotNull(tstAgency1PartnerComposite.TotalAdjustments);
-            Assert.IsNotNull(tstAgency1PartnerComposite.DomesticProductionDed);
+            Assert.IsNotNull(p1Composite.TotalAdjustments);
+            Assert.IsNotNull(p1Composite.DomesticProductionDed);
 
         }
 
@@ -118,66 +118,66 @@ namespace dmcore.Tests
             var childOfPrimary = new Child();
             caseModel.SupportCase.P1.Children.Add("child1", childOfPrimary);
             caseModel.SupportCase.Year = 2017;
-            caseModel.SupportCase.P1.SelfEmployedHealthInsuranceDeduction = decimal.Parse("20000");
+            caseModel.SupportCase.P1.SelfEmployedHealthInsuranceDeduction = 20000M;
             caseModel.Calculate();
-            var tstAgency1PartnerComposite = (PartnerComposite)new CaseReportComposite(caseModel).OptResultComposite.P1Composite;
-            tstAgency1PartnerComposite.SelfEmployedHealthInsuranceDeduction = 100M;
-            tstAgency1PartnerComposite.PrimarySelfEmployedHealthInsuranceDeduction = 100M;
-            tstAgency1PartnerComposite.MonthlySelfEmployedHealthInsuranceDeduction = 100M;
-            tstAgency1PartnerComposite.AnnualSelfEmployedHealthInsuranceDeduction = 100M;
-            tstAgency1PartnerComposite.SemiMonthlySelfEmployedHealthInsuranceDeduction = 100M;
-            tstAgency1PartnerComposite.BiWeeklySelfEmployedHealthInsuranceDeduction = 100M;
-            tstAgency1PartnerComposite.WeeklySelfEmployedHealthInsuranceDeduction = 100M;
-            tstAgency1PartnerComposite.AnnualSelfEmployedHealthInsuranceDeduction = 100M;
-            tstAgency1PartnerComposite.MonthlyHealthInsurancePreTaxWageDed = 100M;
+            var p1Composite = (PartnerComposite)new CaseReportComposite(caseModel).OptResultComposite.P1Composite;
+            p1Composite.SelfEmployedHealthInsuranceDeduction = 100M;
+            p1Composite.PrimarySelfEmployedHealthInsuranceDeduction = 100M;
+            p1Composite.MonthlySelfEmployedHealthInsuranceDeduction = 100M;
+            p1Composite.AnnualSelfEmployedHealthInsuranceDeduction = 100M;
+            p1Composite.SemiMonthlySelfEmployedHealthInsuranceDeduction = 100M;
+            p1Composite.BiWeeklySelfEmployedHealthInsuranceDeduction = 100M;
+            p1Composite.WeeklySelfEmployedHealthInsuranceDeduction = 100M;
+            p1Composite.AnnualSelfEmployedHealthInsuranceDeduction = 100M;
+            p1Composite.MonthlyHealthInsurancePreTaxWageDed = 100M;
 
 
-            tstAgency1PartnerComposite.SemiMonthlyHealthInsurancePreTaxWageDed = 100M;
-            tstAgency1PartnerComposite.BiWeeklyHealthInsurancePreTaxWageDed = 100M;
-            tstAgency1PartnerComposite.WeeklyHealthInsurancePreTaxWageDed = 100M;
-            tstAgency1PartnerComposite.MonthlyRequiredUnionDues = 100M;
-            tstAgency1PartnerComposite.AnnualRequiredUnionDues = 100M;
-            tstAgency1PartnerComposite.SemiMonthlyRequiredUnionDues = 100M;
-            tstAgency1PartnerComposite.BiWeeklyRequiredUnionDues = 100M;
-            tstAgency1PartnerComposite.WeeklyRequiredUnionDues = 100M;
-            tstAgency1PartnerComposite.NonQualMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.PrimaryNonQualMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.MonthlyNonQualMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.AnnualNonQualMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.SemiMonthlyNonQualMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.BiWeeklyNonQualMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.WeeklyNonQualMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.MandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.PrimaryMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.MonthlyMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.AnnualMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.SemiMonthlyMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.BiWeeklyMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.WeeklyMandatoryRetirementContributions = 100M;
-            tstAgency1PartnerComposite.ElectivePtePayment = 400M;
-            tstAgency1PartnerComposite.PrimaryVoluntaryRetirement = 100M;
-            tstAgency1PartnerComposite.MonthlyVoluntaryRetirement = 100M;
-            tstAgency1PartnerComposite.SemiMonthlyVoluntaryRetirement = 100M;
-            tstAgency1PartnerComposite.BiWeeklyVoluntaryRetirement = 100M;
-            tstAgency1PartnerComposite.WeeklyVoluntaryRetirement = 100M;
+            p1Composite.SemiMonthlyHealthInsurancePreTaxWageDed = 100M;
+            p1Composite.BiWeeklyHealthInsurancePreTaxWageDed = 100M;
+            p1Composite.WeeklyHealthInsurancePreTaxWageDed = 100M;
+            p1Composite.MonthlyRequiredUnionDues = 100M;
+            p1Composite.AnnualRequiredUnionDues = 100M;
+            p1Composite.SemiMonthlyRequiredUnionDues = 100M;
+            p1Composite.BiWeeklyRequiredUnionDues = 100M;
+            p1Composite.WeeklyRequiredUnionDues = 100M;
+            p1Composite.NonQualMandatoryRetirementContributions = 100M;
+            p1Composite.PrimaryNonQualMandatoryRetirementContributions = 100M;
+            p1Composite.MonthlyNonQualMandatoryRetirementContributions = 100M;
+            p1Composite.AnnualNonQualMandatoryRetirementContributions = 100M;
+            p1Composite.SemiMonthlyNonQualMandatoryRetirementContributions = 100M;
+            p1Composite.BiWeeklyNonQualMandatoryRetirementContributions = 100M;
+            p1Composite.WeeklyNonQualMandatoryRetirementContributions = 100M;
+            p1Composite.MandatoryRetirementContributions = 100M;
+            p1Composite.PrimaryMandatoryRetirementContributions = 100M;
+            p1Composite.MonthlyMandatoryRetirementContributions = 100M;
+            p1Composite.AnnualMandatoryRetirementContributions = 100M;
+            p1Composite.SemiMonthlyMandatoryRetirementContributions = 100M;
+            p1Composite.BiWeeklyMandatoryRetirementContributions = 100M;
+            p1Composite.WeeklyMandatoryRetirementContributions = 100M;
+            p1Composite.ElectivePtePayment = 400M;
+            p1Composite.PrimaryVoluntaryRetirement = 100M;
+            p1Composite.MonthlyVoluntaryRetirement = 100M;
+            p1Composite.SemiMonthlyVoluntaryRetirement = 100M;
+            p1Composite.BiWeeklyVoluntaryRetirement = 100M;
+            p1Composite.WeeklyVoluntaryRetirement = 100M;
 
-            Assert.IsNotNull(tstAgency1PartnerComposite.SelfEmployedHealthInsuranceDeduction);
-            Assert.IsNotNull(tstAgency1PartnerComposite.PrimarySelfEmployedHealthInsuranceDeduction);
-            Assert.IsNotNull(tstAgency1PartnerComposite.MonthlySelfEmployedHealthInsuranceDeduction);
-            Assert.IsNotNull(tstAgency1PartnerComposite.AnnualSelfEmployedHealthInsuranceDeduction);
-            Assert.IsNotNull(tstAgency1PartnerComposite.SemiMonthlySelfEmployedHealthInsuranceDeduction);
-            Assert.IsNotNull(tstAgency1PartnerComposite.BiWeeklySelfEmployedHealthInsuranceDeduction);
-            Assert.IsNotNull(tstAgency1PartnerComposite.WeeklySelfEmployedHealthInsuranceDeduction);
-            Assert.IsNotNull(tstAgency1PartnerComposite.TotalAdjustments);
-            Assert.IsNotNull(tstAgency1PartnerComposite.DomesticProductionDed);
+            Assert.IsNotNull(p1Composite.SelfEmployedHealthInsuranceDeduction);
+            Assert.IsNotNull(p1Composite.PrimarySelfEmployedHealthInsuranceDeduction);
+            Assert.IsNotNull(p1Composite.MonthlySelfEmployedHealthInsuranceDeduction);
+            Assert.IsNotNull(p1Composite.AnnualSelfEmployedHealthInsuranceDeduction);
+            Assert.IsNotNull(p1Composite.SemiMonthlySelfEmployedHealthInsuranceDeduction);
+            Assert.IsNotNull(p1Composite.BiWeeklySelfEmployedHealthInsuranceDeduction);
+            Assert.IsNotNull(p1Composite.WeeklySelfEmployedHealthInsuranceDeduction);
+            Assert.IsNotNull(p1Composite.TotalAdjustments);
+            Assert.IsNotNull(p1Composite.DomesticProductionDed);
             // With no new spouse set up, the name is expected to be empty, unlike the "New spouse"
             // name checked elsewhere.
-            Assert.IsEmpty(tstAgency1PartnerComposite.NewSpouse.Name);
+            Assert.IsEmpty(p1Composite.NewSpouse.Name);
         }
 
 
         [Test]
-        public void NewSpouseTest()
+        public void IncludeMinWagesOnReportTest()
         {
             caseModel = CaseModel.GetTaxesOnlyModel();
 

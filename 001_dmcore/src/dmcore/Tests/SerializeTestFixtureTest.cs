@@ -22,12 +22,12 @@ namespace dmcore.Tests
 	/// Wraps a single relationship so it can be written on its own through the case writer.
 	/// </summary>
 	[DMSerialization(Recurse = true)]
-	public class anon
+	public class RelationshipHolder
 	{
 		[DMSerialization]
 		public PersonalRelationship PrimaryRelationship { get; set; }
 
-		public anon()
+		public RelationshipHolder()
 		{
 			PrimaryRelationship = new PersonalRelationship();
 		}
@@ -104,7 +104,7 @@ namespace dmcore.Tests
 			var sr = new StreamReader(stream);
 			var xml = sr.ReadToEnd();
 			stream.Seek(0, SeekOrigin.Begin);
-			return xml.ToString();
+			return xml;
 		}
 
 		private void printXmlString() { Console.WriteLine(getXmlString()); }
@@ -175,7 +175,7 @@ namespace dmcore.Tests
 		[Test]
 		public void SerializePersonalRelationshipTest()
 		{
-			writer.writeObject(new anon());
+			writer.writeObject(new RelationshipHolder());
 		}
 
 		[Test]
@@ -199,7 +199,7 @@ namespace dmcore.Tests
 		[TestCase("Semi-annual")]
 		[TestCase("Monthly")]
 		[TestCase("Yearly")]
-		public void SerializeUserQbidTest1(string timePeriod)
+		public void SerializeReportPeriodTest(string timePeriod)
 		{
 			supportCase = new SupportCase();
 

@@ -24,9 +24,9 @@ namespace dmcore.Tests
          // One 8-hour appointment on the start date counts as one unique day.
          schedule.AddAppointment(new TimeshareAppointment{Hours = 8, Date = schedule.StartDate});
 
-         int actual = 1;
-         int expected = schedule.UniqueDays;
-         Assert.AreEqual(actual, expected);
+         int expected = 1;
+         int actual = schedule.UniqueDays;
+         Assert.AreEqual(expected, actual);
       }
 
       [Test]

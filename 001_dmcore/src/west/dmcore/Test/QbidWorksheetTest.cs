@@ -44,10 +44,9 @@ namespace west.dmcore.Test
         {
             var qbid = new QualifiedBusinessIncomeDeduction();
             qbid.IsServiceBusiness = true;
-            decimal income;
             // The chained assignment gives income, taxable income and wages all 500000, which with
             // a service business is expected to yield no deduction.
-            qbid.QualifiedBusinessIncome = income = qbid.TaxableIncome = qbid.BusinessWages = 500000M;
+            qbid.QualifiedBusinessIncome = qbid.TaxableIncome = qbid.BusinessWages = 500000M;
 
             Assert.AreEqual(0.0m, qbid.TotalQbi);
         }
